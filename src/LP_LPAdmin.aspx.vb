@@ -236,7 +236,7 @@ Partial Class LP_LPAdmin
                 ddlHosp.SelectedValue = Session("MHCODE")
 
                 Dim bSts As Boolean = False
-                strResult = _labPortalBLL.AddCustomer(ddlCustomer.SelectedValue, ddlHospital.SelectedValue)
+                bSts = _labPortalBLL.AddCustomer(ddlCustomer.SelectedValue, ddlHospital.SelectedValue)
 
                 If bSts = False Then
                     _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)

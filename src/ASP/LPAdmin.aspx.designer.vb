@@ -7,6 +7,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
 Public Class lp_lpadmin_aspx
     Inherits Global.LP_LPAdmin
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __stringResource As Object
@@ -630,7 +631,7 @@ Public Class lp_lpadmin_aspx
         ctrl.TemplateControl = Me
         ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control3))
         ctrl.ID = "UpdatePanel1"
-        CType(ctrl, IAttributeAccessor).SetAttribute("style", "padding:2px")
+        If TypeOf CObj(ctrl) Is IAttributeAccessor Then CType(ctrl, IAttributeAccessor).SetAttribute("style", "padding:2px")
         Return ctrl
     End Function
 
