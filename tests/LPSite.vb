@@ -3,6 +3,7 @@
 Public Class LPSite
     Public Const Page As String = "/LP/LPAdmin.aspx"
     Public Const Prefix As String = "ctl00$ContentPlaceHolder1$"
+    Public Shared ReadOnly BaseUrl As String = If(Environment.GetEnvironmentVariable("LP_URL"), "http://127.0.0.1:8090")
     Private ReadOnly _client As New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer})
     Public Property Url As String
     ''' <summary>The last page, or after a postback the UpdatePanel's new content.</summary>
@@ -12,7 +13,7 @@ Public Class LPSite
     Public Property Fields As New Dictionary(Of String, String)
 
     Public Sub New()
-        _client.BaseAddress = New Uri(If(Environment.GetEnvironmentVariable("LP_URL"), "http://127.0.0.1:8090"))
+        _client.BaseAddress = New Uri(BaseUrl)
     End Sub
 
     Public Shared Function SignedIn(name As String, Optional password As String = "pw") As LPSite
