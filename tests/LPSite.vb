@@ -61,7 +61,7 @@ Public Class LPSite
     End Function
 
     Public Sub SetField(id As String, value As String)
-        If value Is Nothing Then Fields.Remove(Prefix & id) Else Fields(Prefix & id) = value
+        Fields(Prefix & id) = value
     End Sub
 
     ''' <summary>The unique name of a control in the list's row that shows the user name.</summary>
