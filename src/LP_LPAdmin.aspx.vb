@@ -241,15 +241,17 @@ Partial Class LP_LPAdmin
                 If bSts = False Then
                     _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)
 
+                Else
+                    _genFn.RunScript(Me, "ShowError('Info','Data Saved Successfully');", False)
+                    _genFn.RunScript(Me, "$('#ContentPlaceHolder1_txtName').focus();", True)
                 End If
-                _genFn.RunScript(Me, "ShowError('Info','Data Saved Successfully');", False)
-                _genFn.RunScript(Me, "$('#ContentPlaceHolder1_txtName').focus();", True)
             Else
                 _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)
             End If
         Catch ex As Exception
             Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)
         End Try
     End Sub
 
@@ -281,8 +283,8 @@ Partial Class LP_LPAdmin
                     If IsDBNull(Dt.Rows(0)("LPC_PASSWORD")) = True Then
                         txtPassword.Value = ""
                     Else
-                        _genFn.RunScript(Me, "$('input[id*=txtRePassword]').val('" & Dt.Rows(0)("LPC_PASSWORD") & "')", True)
-                        _genFn.RunScript(Me, "$('input[id*=txtPassword]').val('" & Dt.Rows(0)("LPC_PASSWORD") & "')", True)
+                        _genFn.RunScript(Me, "$('input[id*=txtRePassword]').val('" & HttpUtility.JavaScriptStringEncode(Dt.Rows(0)("LPC_PASSWORD")) & "')", True)
+                        _genFn.RunScript(Me, "$('input[id*=txtPassword]').val('" & HttpUtility.JavaScriptStringEncode(Dt.Rows(0)("LPC_PASSWORD")) & "')", True)
                     End If
                     If IsDBNull(Dt.Rows(0)("LPC_DISPLAYNAME")) = True Then
                         txtDisplayName.Value = ""
@@ -321,27 +323,27 @@ Partial Class LP_LPAdmin
                         ddlHosp.SelectedValue = Dt.Rows(0)("MH_CODE")
                     End If
 
-                    If IsDBNull(Dt.Rows(0)("LPC_DASHBOARD")) = True Or Dt.Rows(0)("LPC_DASHBOARD") = "N" Then
+                    If IsDBNull(Dt.Rows(0)("LPC_DASHBOARD")) = True OrElse Dt.Rows(0)("LPC_DASHBOARD") = "N" Then
                         chkDashboard.Checked = False
                     Else
                         chkDashboard.Checked = True
                     End If
-                    If IsDBNull(Dt.Rows(0)("LPC_LABRESULT")) = True Or Dt.Rows(0)("LPC_LABRESULT") = "N" Then
+                    If IsDBNull(Dt.Rows(0)("LPC_LABRESULT")) = True OrElse Dt.Rows(0)("LPC_LABRESULT") = "N" Then
                         chkLabResult.Checked = False
                     Else
                         chkLabResult.Checked = True
                     End If
-                    If IsDBNull(Dt.Rows(0)("LPC_LABPRINT")) = True Or Dt.Rows(0)("LPC_LABPRINT") = "N" Then
+                    If IsDBNull(Dt.Rows(0)("LPC_LABPRINT")) = True OrElse Dt.Rows(0)("LPC_LABPRINT") = "N" Then
                         chkResultPrint.Checked = False
                     Else
                         chkResultPrint.Checked = True
                     End If
-                    If IsDBNull(Dt.Rows(0)("LPC_LABDUPLPRINT")) = True Or Dt.Rows(0)("LPC_LABDUPLPRINT") = "N" Then
+                    If IsDBNull(Dt.Rows(0)("LPC_LABDUPLPRINT")) = True OrElse Dt.Rows(0)("LPC_LABDUPLPRINT") = "N" Then
                         chkResultDupPrint.Checked = False
                     Else
                         chkResultDupPrint.Checked = True
                     End If
-                    If IsDBNull(Dt.Rows(0)("LPC_REPORTS")) = True Or Dt.Rows(0)("LPC_REPORTS") = "N" Then
+                    If IsDBNull(Dt.Rows(0)("LPC_REPORTS")) = True OrElse Dt.Rows(0)("LPC_REPORTS") = "N" Then
                         chkReports.Checked = False
                     Else
                         chkReports.Checked = True

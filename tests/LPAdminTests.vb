@@ -98,6 +98,14 @@ Public Class LPAdminTests
         Assert.Equal(name & "|secret|New User|ADM|1|H01|" & rh & "|Y|N|N|N|Y", Db.Text("SELECT concat_ws('|', LPC_NAME, LPC_PASSWORD, LPC_DISPLAYNAME, " &
             "LPC_USERTYPE, LPN_ACTIVE, MH_CODE, RH_CODE, LPC_DASHBOARD, LPC_LABPRINT, LPC_LABRESULT, LPC_LABDUPLPRINT, LPC_REPORTS) FROM LABPORTALUSER WHERE LPC_NAME = $1", name))
         Assert.Equal(rh, Db.Text("SELECT RH_CODE FROM CUSTOMER WHERE CustID = $1", customer))
+
+        ' The customer is gone by the time of Save: the customer link fails, and only the error shows.
+        full("txtName") = name & "b"
+        fill()
+        Db.Scalar("DELETE FROM CUSTOMER WHERE CustID = $1", customer)
+        site.Click("btSave")
+        Assert.True(site.Ran("ShowError('Error','Error on Saving')"))
+        Assert.False(site.Ran("Data Saved Successfully"))
     End Sub
 
     <Fact>
@@ -105,6 +113,7 @@ Public Class LPAdminTests
         Dim rh = Db.NewReferenceHospital()
         Dim site = LPSite.SignedIn(Db.NewUser("SUP", rh))
         Dim name = Db.NewUser("NRU", rh, dashboard:="Y")
+        Db.Scalar("UPDATE LABPORTALUSER SET LPC_LABRESULT = NULL, LPC_REPORTS = 'Y' WHERE LPC_NAME = $1", name)
         site.Open(LPSite.Page)
         site.Click(site.RowControl(name, "btnedit"), image:=True)
         Assert.Equal(name, site.Field("txtName"))
@@ -112,7 +121,9 @@ Public Class LPAdminTests
         Assert.True(site.Ran("$('input[id*=txtPassword]').val('pw')"))
         Assert.True(site.Ran("showdiv();"))
         Assert.Equal("on", site.Field("chkDashboard"))
-        Assert.Null(site.Field("chkReports"))
+        Assert.Null(site.Field("chkLabResult"))
+        Assert.Null(site.Field("chkResultPrint"))
+        Assert.Equal("on", site.Field("chkReports"))
         Assert.Equal(rh, site.Field("ddlCustomer"))
         Assert.Equal("H02", site.Field("ddlHosp"))
 
