@@ -147,11 +147,11 @@ Public Class lp_lpadmin_aspx
         ctrl.SetStaticString(3, vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width:10% !important"">" & vbCrLf & "                                        " & vbCrLf & "                                        ")
         ctrl.SetStaticString(4, vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width:10% !important"">" & vbCrLf & "                                      " & vbCrLf & "                                        ")
         ctrl.SetStaticString(5, vbCrLf & "                                    </td>" & vbCrLf & "                                    <td class='' style=""width:5% !important;text-align:right"">" & vbCrLf & "                                        ")
-        AddHandler ctrl.DataBinding, AddressOf Me.__DataBind__control7
+        AddHandler ctrl.DataBinding, AddressOf Me.__DataBinding__control7
         Return ctrl
     End Function
 
-    Public Sub __DataBind__control7(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Sub __DataBinding__control7(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim item As RepeaterItem
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         item = CType(target.BindingContainer, RepeaterItem)
