@@ -52,7 +52,6 @@ Partial Class LP_LPAdmin
                 _genFn.RunScript(Me, "$('#DivNoContent').show();$('#DivViewUser').hide();", True)
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -70,7 +69,6 @@ Partial Class LP_LPAdmin
                 cmbUsertype.Items.Add(li)
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -87,7 +85,6 @@ Partial Class LP_LPAdmin
                 ddlHosp.Items.Insert(0, "----Select-----")
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -111,7 +108,6 @@ Partial Class LP_LPAdmin
 
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -128,7 +124,6 @@ Partial Class LP_LPAdmin
                 ddlHospital.Items.Insert(0, "----Select-----")
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -249,7 +244,6 @@ Partial Class LP_LPAdmin
                 _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
             _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)
         End Try
@@ -363,7 +357,6 @@ Partial Class LP_LPAdmin
                 End If
             End If
         Catch ex As Exception
-            Dim _genFn As New GenFunction
             _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
 
