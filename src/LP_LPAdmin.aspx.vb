@@ -211,9 +211,7 @@ Partial Class LP_LPAdmin
                 End If
 
             End With
-            Dim strResult As String = ""
-            strResult = _labPortalBLL.SaveLPUserDetails(LabPortalUser)
-            If strResult Then
+            If _labPortalBLL.SaveLPUserDetails(LabPortalUser) Then
                 cmbUsertype.Value = "NRU"
                 cmbactive.Value = 1
                 txtName.Value = ""
@@ -230,10 +228,7 @@ Partial Class LP_LPAdmin
                 hdnLPNSlNo.Value = ""
                 ddlHosp.SelectedValue = Session("MHCODE")
 
-                Dim bSts As Boolean = False
-                bSts = _labPortalBLL.AddCustomer(ddlCustomer.SelectedValue, ddlHospital.SelectedValue)
-
-                If bSts = False Then
+                If _labPortalBLL.AddCustomer(ddlCustomer.SelectedValue, ddlHospital.SelectedValue) = False Then
                     _genFn.RunScript(Me, "ShowError('Error','Error on Saving');", True)
 
                 Else
@@ -346,10 +341,7 @@ Partial Class LP_LPAdmin
                 End If
             End If
             If e.CommandName = "Delete" Then
-                Dim strResult As String = ""
-                strResult = _labPortalBLL.DeleteUser(e.CommandArgument.ToString.Trim)
-
-                If strResult = True Then
+                If _labPortalBLL.DeleteUser(e.CommandArgument.ToString.Trim) = True Then
                     _genFn.RunScript(Me, "ShowError('Info','Data Deleted Successfully');", False)
                     FillRepeater()
                 Else
