@@ -631,7 +631,7 @@ Public Class lp_lpadmin_aspx
         ctrl.TemplateControl = Me
         ctrl.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control3))
         ctrl.ID = "UpdatePanel1"
-        If TypeOf CObj(ctrl) Is IAttributeAccessor Then CType(ctrl, IAttributeAccessor).SetAttribute("style", "padding:2px")
+        If TypeOf ctrl Is IAttributeAccessor Then CType(ctrl, IAttributeAccessor).SetAttribute("style", "padding:2px")
         Return ctrl
     End Function
 
